@@ -1,4 +1,36 @@
 Module mdl_Block_Operationen
+    ' Erzeuge einen UND-Block auf dem Panel
+    ' Parameter: Position (untere Mitte des Blockes), Container (Panel oder angeklickter Block)
+    Public Sub PaintUNDBox(ByVal Position As Point, ByVal Container As Object)
+        PaintBox(Of cntrl_UND)("UND", Position, Container)
+    End Sub
+
+    ' Erzeuge einen ODER-Block auf dem Panel
+    ' Parameter: Position (untere Mitte des Blockes), Container (Panel oder angeklickter Block)
+    Public Sub PaintOderBox(ByVal Position As Point, ByVal Container As Object)
+        PaintBox(Of cntrl_ODER)("ODER", Position, Container)
+    End Sub
+
+    ' Erzeuge einen Block, benenne ihn nach Funktion und Anzahl und setze ihn auf das Panel
+    ' Parameter: Funktion, Position (untere Mitte des Blockes), Container
+    Private Sub PaintBox(Of Block As {Control, New})(ByVal Funktion As String, ByVal Position As Point, ByVal Container As Object)
+        ' Ein Klick auf einen vorhandenen Block erzeugt keinen neuen
+        If CType(Container, Control).Name <> "Panel" Then
+            Exit Sub
+        End If
+
+        If frm_Main.Panel.Controls.Count >= frm_Main.MaximaleBoxAnzahl Then
+            Exit Sub
+        End If
+
+        Dim Box As New Block
+        Box.Name = Funktion & "_" & frm_Main.Panel.Controls.Count
+        Box.Location = New Point(Position.X - Box.Width \ 2, Position.Y - Box.Height)
+        frm_Main.Panel.Controls.Add(Box)
+
+        frm_Main.IstDateiGespeichert = False
+    End Sub
+
     ' Lösche ein erzeugtes Objekt aus dem Panel
     ' Parameter: Objekt-Referenz
     Public Sub LöscheBox(ByVal Referenz As Object)

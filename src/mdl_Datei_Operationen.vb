@@ -92,6 +92,7 @@ Module mdl_Datei_Operationen
             ' Lines whose prefix matches neither case create no block.
             Select Case Funktionsname
                 Case "UND"
+                    PaintUNDBox(HolePositionAusString(List.SelectedItem), frm_Main.Panel)
                 Case "ODER"
                     PaintOderBox(HolePositionAusString(List.SelectedItem), frm_Main.Panel)
             End Select

@@ -1,0 +1,45 @@
+' Stand-in for Microsoft.VisualBasic.PowerPacks, which is not to be had here. It holds only what
+' cntrl_UND.Designer.vb and cntrl_ODER.Designer.vb use; ShapeContainer paints the ovals.
+Namespace Global.Microsoft.VisualBasic.PowerPacks
+
+    Public Enum BackStyle
+        Transparent
+        Opaque
+    End Enum
+
+    Public MustInherit Class Shape
+        Public Property Name As String
+        Public Property BackColor As Color
+        Public Property BackStyle As BackStyle
+        Public Property BorderColor As Color
+        Public Property FillColor As Color
+        Public Property FillGradientColor As Color
+        Public Property Location As Point
+        Public Property Size As Size
+    End Class
+
+    Public Class OvalShape
+        Inherits Shape
+    End Class
+
+    Public Class ShapeContainer
+        Inherits Control
+
+        Public ReadOnly Property Shapes As New List(Of Shape)
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            For Each Oval As OvalShape In Shapes.OfType(Of OvalShape)()
+                Dim Bounds As New Rectangle(Oval.Location, Oval.Size)
+                If Oval.BackStyle = BackStyle.Opaque Then
+                    Using Brush As New SolidBrush(Oval.BackColor)
+                        e.Graphics.FillEllipse(Brush, Bounds)
+                    End Using
+                End If
+                Using Pen As New Pen(Oval.BorderColor)
+                    e.Graphics.DrawEllipse(Pen, Bounds)
+                End Using
+            Next
+        End Sub
+    End Class
+End Namespace
