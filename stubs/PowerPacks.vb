@@ -27,6 +27,15 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
 
         Public ReadOnly Property Shapes As New List(Of Shape)
 
+        ' The ovals scale with the block, as its panel does when the form's font differs.
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            For Each Oval As Shape In Shapes
+                Oval.Location = New Point(CInt(Oval.Location.X * factor.Width), CInt(Oval.Location.Y * factor.Height))
+                Oval.Size = New Size(CInt(Oval.Size.Width * factor.Width), CInt(Oval.Size.Height * factor.Height))
+            Next
+        End Sub
+
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             For Each Oval As OvalShape In Shapes.OfType(Of OvalShape)()
