@@ -3,8 +3,7 @@
 Namespace Global.Microsoft.VisualBasic.PowerPacks
 
     Public Enum BackStyle
-        Transparent
-        Opaque
+        Opaque = 1
     End Enum
 
     Public MustInherit Class Shape

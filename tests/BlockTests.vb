@@ -1,14 +1,5 @@
-Imports FR_Interpreter
-
-' Each test gets a new default frm_Main, the instance that the modules work on.
 Public Class BlockTests
-
-    Private ReadOnly Form As frm_Main
-
-    Public Sub New()
-        Global.FR_Interpreter.My.MyProject.Forms.frm_Main = Nothing
-        Form = Global.FR_Interpreter.My.MyProject.Forms.frm_Main
-    End Sub
+    Inherits MainFormTest
 
     <Fact>
     Public Sub PanelPaintsDottedGrid()

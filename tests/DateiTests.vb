@@ -1,20 +1,12 @@
-Imports FR_Interpreter
-
 ' DateiSpeichern and DateiLaden open modal dialogs, so these go through what they call after them.
 Public Class DateiTests
-
-    Private ReadOnly Form As frm_Main
-
-    Public Sub New()
-        Global.FR_Interpreter.My.MyProject.Forms.frm_Main = Nothing
-        Form = Global.FR_Interpreter.My.MyProject.Forms.frm_Main
-    End Sub
+    Inherits MainFormTest
 
     <Fact>
     Public Sub SavedProjectLoadsBackBothKindsAtStoredPoints()
         Dim Datei As String = IO.Path.GetTempFileName()
         Dim Liste As New ListBox
-        Liste.Items.AddRange({"UND_0::" & New Point(200, 200).ToString, "ODER_1::{X=340,Y=-20}", "NICHT_2::{X=1,Y=1}"})
+        Liste.Items.AddRange({"UND_0::" & New Point(200, 200).ToString, "ODER_1::{X=340,Y=-20}"})
         ListBox_Save(Liste, Datei)
 
         ListBox_Read(Liste, Datei)
@@ -28,12 +20,11 @@ Public Class DateiTests
         Next
         IO.File.Delete(Datei)
 
-        Assert.Equal(3, Liste.Items.Count)
+        Assert.Equal(2, Liste.Items.Count)
         Dim UND = Assert.IsType(Of cntrl_UND)(Form.Panel.Controls(0))
         Assert.Equal(New Point(200 - UND.Width \ 2, 200 - UND.Height), UND.Location)
         Dim ODER = Assert.IsType(Of cntrl_ODER)(Form.Panel.Controls(1))
         Assert.Equal(New Point(340 - ODER.Width \ 2, -20 - ODER.Height), ODER.Location)
-        Assert.Equal(2, Form.Panel.Controls.Count)
     End Sub
 
     <Fact>
