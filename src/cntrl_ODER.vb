@@ -17,7 +17,7 @@ Public Class cntrl_ODER
     End Property
     Public ReadOnly Property Ausgang() As Byte
         Get
-            If E1 = False And E2 = False And E3 = False And E4 = False Then Ausgang = 11 Else Ausgang = 0
+            If E1 = False And E2 = False And E3 = False And E4 = False Then Ausgang = 0 Else Ausgang = 1
         End Get
     End Property
 

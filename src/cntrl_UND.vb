@@ -22,8 +22,8 @@ Public Class cntrl_UND
     Public A_Connected As Boolean
     Public ReadOnly Property Ausgang() As Byte
         Get
-            If E1 = 0 And E2 = 0 And E3 = 0 And E4 = 0 Then
-                Return 11
+            If E1 <> 0 And E2 <> 0 And E3 <> 0 And E4 <> 0 Then
+                Return 1
             Else
                 Return 0
             End If

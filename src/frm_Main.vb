@@ -27,14 +27,14 @@ Public Class frm_Main
     End Sub
 
     Sub GenerellesMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel.MouseDown
-        ' MousePosition is in screen coordinates, not panel coordinates. With RasterMass 20, a
-        ' press is ignored when the screen X is below 40 or the screen Y is below 60.
-        If MousePosition.X < (RasterMass * 2) _
-  Or MousePosition.Y < (RasterMass * 3) Then
+        ' MousePosition is in screen coordinates, so it is taken into the panel's. With RasterMass
+        ' 20, a press is ignored when the panel X is below 40 or the panel Y is below 60.
+        If Panel.PointToClient(MousePosition).X < (RasterMass * 2) _
+  Or Panel.PointToClient(MousePosition).Y < (RasterMass * 3) Then
             Exit Sub
         End If
         Dim _mstgska As New Point
-        _mstgska = Windows.Forms.Control.MousePosition
+        _mstgska = Panel.PointToClient(Windows.Forms.Control.MousePosition)
         OptimiereRasterPosition(_mstgska)
         If e.Button = MouseButtons.Left Then
             Select Case AktuelleAktion
@@ -102,7 +102,6 @@ Public Class frm_Main
     Private Sub NeuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NeuToolStripMenuItem.Click
         LöscheLetzteAktion()
         DateiNeu()
-        IstDateiGespeichert = True
     End Sub
 
     Private Sub ProjektSpeichernToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProjektSpeichernToolStripMenuItem.Click
@@ -110,7 +109,6 @@ Public Class frm_Main
         ' Blocks are renumbered before DateiSpeichern runs.
         RenummeriereBoxen()
         DateiSpeichern()
-        IstDateiGespeichert = True
     End Sub
 
     Private Sub ProjektLadenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProjektLadenToolStripMenuItem.Click
@@ -118,7 +116,6 @@ Public Class frm_Main
         ' Blocks menu and mouse input while DateiLaden runs.
         Me.Enabled = False
         DateiLaden()
-        IstDateiGespeichert = True
         Me.Enabled = True
     End Sub
 
@@ -227,6 +224,7 @@ Public Class frm_Main
                 Next
             Next
         End If
+        pp.Dispose()
 
     End Sub
 

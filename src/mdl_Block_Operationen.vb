@@ -63,7 +63,7 @@ Module mdl_Block_Operationen
             Exit Sub
         End If
 
-        Dim akt_Mausposition As Point = Control.MousePosition
+        Dim akt_Mausposition As Point = frm_Main.Panel.PointToClient(Control.MousePosition)
         OptimiereRasterPosition(akt_Mausposition)
 
         ' The snapped mouse point becomes the block's bottom centre, the same anchor

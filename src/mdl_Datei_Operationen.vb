@@ -7,6 +7,7 @@ Module mdl_Datei_Operationen
             If MsgBox("Wollen sie wirklich alle Blöcke löschen ?", MsgBoxStyle.OkCancel, "Datei leeren") = MsgBoxResult.Ok Then
                 frm_Main.Panel.Controls.Clear()
                 frm_Main.LöscheLetzteAktion()
+                frm_Main.IstDateiGespeichert = True
             End If
         End If
 
@@ -20,10 +21,8 @@ Module mdl_Datei_Operationen
             Exit Sub
         End If
 
-        ' The dialog result is not read; an empty file name counts as cancel.
-        frm_Main.SaveFileDialog.ShowDialog()
-
-        If frm_Main.SaveFileDialog.FileName = "" Then
+        ' Cancelling the dialog, or an empty file name, ends here.
+        If frm_Main.SaveFileDialog.ShowDialog() <> DialogResult.OK Or frm_Main.SaveFileDialog.FileName = "" Then
             Exit Sub
         End If
 
@@ -42,6 +41,7 @@ Module mdl_Datei_Operationen
         Next Counter
 
         ListBox_Save(List, frm_Main.SaveFileDialog.FileName)
+        frm_Main.IstDateiGespeichert = True
 
         MsgBox("Projekt gespeichert", MsgBoxStyle.Information)
     End Sub
@@ -54,9 +54,7 @@ Module mdl_Datei_Operationen
             End If
         End If
 
-        frm_Main.OpenFileDialog.ShowDialog()
-
-        If frm_Main.OpenFileDialog.FileName = "" Then
+        If frm_Main.OpenFileDialog.ShowDialog() <> DialogResult.OK Or frm_Main.OpenFileDialog.FileName = "" Then
             MsgBox("Ungültige Datei gewählt !!!", MsgBoxStyle.Critical, "Fehler")
             Exit Sub
         End If
@@ -79,8 +77,9 @@ Module mdl_Datei_Operationen
         For Counter As Integer = 0 To List.Items.Count - 1
 
             ' Laden nur bis MaxAnweisungen
-            If List.SelectedIndex >= frm_Main.MaximaleBoxAnzahl Then
+            If Counter >= frm_Main.MaximaleBoxAnzahl Then
                 frm_Main.ProgressBar.Visible = False
+                frm_Main.IstDateiGespeichert = True
                 Exit Sub
             End If
 
@@ -101,6 +100,7 @@ Module mdl_Datei_Operationen
         Next Counter
 
         frm_Main.ProgressBar.Visible = False
+        frm_Main.IstDateiGespeichert = True
 
     End Sub
 

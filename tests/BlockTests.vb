@@ -18,6 +18,31 @@ Public Class BlockTests
         Assert.Equal("UND_0", Block.Name)
         Assert.Equal(New Point(200 - Block.Width \ 2, 200 - Block.Height), Block.Location)
         Assert.False(Form.IstDateiGespeichert)
+
+        Block.E1 = 1
+        Block.E2 = 1
+        Block.E3 = 1
+        Block.E4 = 1
+        Assert.Equal(Of Byte)(1, Block.Ausgang)
+        Block.E4 = 0
+        Assert.Equal(Of Byte)(0, Block.Ausgang)
+    End Sub
+
+    <Fact>
+    Public Sub PressInUNDModePlacesBlockAtPanelPointOutsideDeadZone()
+        Form.StartPosition = FormStartPosition.Manual
+        Form.Location = New Point(100, 60)
+        Form.Show()
+        Form.UNDToolStripMenuItem.PerformClick()
+
+        Cursor.Position = Form.Panel.PointToScreen(New Point(30, 200))
+        Form.GenerellesMouseDown(Form.Panel, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.Equal(0, Form.Panel.Controls.Count)
+
+        Cursor.Position = Form.Panel.PointToScreen(New Point(205, 195))
+        Form.GenerellesMouseDown(Form.Panel, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Dim Block = Assert.IsType(Of cntrl_UND)(Assert.Single(Form.Panel.Controls.Cast(Of Control)))
+        Assert.Equal(New Point(200 - Block.Width \ 2, 200 - Block.Height), Block.Location)
     End Sub
 
     <Fact>
@@ -28,6 +53,10 @@ Public Class BlockTests
         Dim Block = Assert.IsType(Of cntrl_ODER)(Form.Panel.Controls(1))
         Assert.Equal("ODER_1", Block.Name)
         Assert.Equal(New Point(400 - Block.Width \ 2, 300 - Block.Height), Block.Location)
+
+        Assert.Equal(Of Byte)(0, Block.Ausgang)
+        Block.E3 = 1
+        Assert.Equal(Of Byte)(1, Block.Ausgang)
     End Sub
 
     <Fact>
@@ -46,8 +75,8 @@ Public Class BlockTests
         Form.UNDToolStripMenuItem.PerformClick()
         Assert.Equal("UND", Form.AktuelleAktion)
 
-        ' GenerellesMouseDown ignores presses near the screen's top left corner.
-        Cursor.Position = New Point(300, 300)
+        ' GenerellesMouseDown ignores presses near the panel's top left corner.
+        Cursor.Position = Form.Panel.PointToScreen(New Point(300, 300))
         Form.GenerellesMouseDown(Form.Panel, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
 
         Assert.False(Form.UNDToolStripMenuItem.Checked)
@@ -73,7 +102,7 @@ Public Class BlockTests
         PaintUNDBox(New Point(200, 200), Form.Panel)
         Dim Block = Form.Panel.Controls(0)
 
-        Cursor.Position = New Point(305, 395)
+        Cursor.Position = Form.Panel.PointToScreen(New Point(305, 395))
         VerschiebeBox(Block)
         Assert.Equal(New Point(300 - Block.Width \ 2, 400 - Block.Height), Block.Location)
 

@@ -27,6 +27,44 @@ Public Class DateiTests
         Assert.Equal(New Point(340 - ODER.Width \ 2, -20 - ODER.Height), ODER.Location)
     End Sub
 
+    ' Closes every other window while one waits, as its Cancel button does.
+    Private Sub BrichDialogeAb(Aktion As Action)
+        Using Uhr As New Timer With {.Interval = 300}
+            AddHandler Uhr.Tick, Sub()
+                                     For Each Fenster In Application.OpenForms.Cast(Of Form)().Where(Function(Offen) Offen IsNot Form).ToArray()
+                                         Fenster.Close()
+                                     Next
+                                 End Sub
+            Uhr.Start()
+            Aktion()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CancelledSaveAfterEarlierSaveWritesNothingAndStaysUnsaved()
+        Dim Datei As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".FRI")
+        PaintUNDBox(New Point(200, 200), Form.Panel)
+        Form.SaveFileDialog.FileName = Datei
+
+        BrichDialogeAb(Sub() Form.ProjektSpeichernToolStripMenuItem.PerformClick())
+
+        Assert.False(IO.File.Exists(Datei))
+        Assert.False(Form.IstDateiGespeichert)
+    End Sub
+
+    <Fact>
+    Public Sub CancelledLoadAfterEarlierLoadKeepsPanel()
+        Dim Datei As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(Datei, "UND_0::{X=200,Y=200}")
+        Form.OpenFileDialog.FileName = Datei
+
+        BrichDialogeAb(Sub() Form.ProjektLadenToolStripMenuItem.PerformClick())
+        IO.File.Delete(Datei)
+
+        Assert.Equal(0, Form.Panel.Controls.Count)
+        Assert.False(Form.IstDateiGespeichert)
+    End Sub
+
     <Fact>
     Public Sub ListBoxReadOfMissingFileGivesEmptyList()
         Dim Liste As New ListBox
