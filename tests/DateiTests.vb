@@ -1,4 +1,5 @@
-' DateiSpeichern and DateiLaden open modal dialogs, so these go through what they call after them.
+' DateiSpeichern and DateiLaden open modal dialogs: the round trip goes through what they call after
+' them, and the cancel cases close the dialogs from a timer.
 Public Class DateiTests
     Inherits MainFormTest
 
