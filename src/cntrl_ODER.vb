@@ -22,7 +22,7 @@ Public Class cntrl_ODER
     End Property
 
 
-    Private Sub cntrl_UND_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub cntrl_ODER_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' Runs on every repaint, so a renamed block shows its new Name next time it is drawn,
         ' replacing the designer's placeholder text.
         lbl_BlockNumber.Text = Me.Name
@@ -56,7 +56,7 @@ Public Class cntrl_ODER
         frm_Main.GenerellesMouseMove(Me, e)
     End Sub
 
-    Private Sub cntrl_UND_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub cntrl_ODER_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Double buffering keeps the block from flickering while dragged.
         Me.SetStyle(System.Windows.Forms.ControlStyles.DoubleBuffer, True)
         Me.SetStyle(ControlStyles.SupportsTransparentBackColor, True)
