@@ -33,15 +33,14 @@ Public Class frm_Main
   Or Panel.PointToClient(MousePosition).Y < (RasterMass * 3) Then
             Exit Sub
         End If
-        Dim _mstgska As New Point
-        _mstgska = Panel.PointToClient(Windows.Forms.Control.MousePosition)
-        OptimiereRasterPosition(_mstgska)
+        Dim Rasterpunkt As Point = Panel.PointToClient(MousePosition)
+        OptimiereRasterPosition(Rasterpunkt)
         If e.Button = MouseButtons.Left Then
             Select Case AktuelleAktion
                 Case UNDToolStripMenuItem.ToString
-                    PaintUNDBox(_mstgska, sender)
+                    PaintUNDBox(Rasterpunkt, sender)
                 Case ODERToolStripMenuItem.ToString
-                    PaintOderBox(_mstgska, sender)
+                    PaintOderBox(Rasterpunkt, sender)
                 Case LöschenToolStripMenuItem.ToString
                     LöscheBox(sender)
                 Case VerschiebenToolStripMenuItem.ToString
