@@ -201,7 +201,6 @@ Public Class frm_Main
         Dim gg As Graphics = e.Graphics
         Dim pp As New Pen(System.Drawing.Color.Bisque)
 
-        Dim pt As New Point
         Dim ZeicheLinien As Boolean = False
         Dim x, y As Integer
 
@@ -216,10 +215,8 @@ Public Class frm_Main
             ' Dots sit at 10, 30, 50 and so on with RasterMass 20, up to the panel size.
             For x = 10 To Panel.Width Step RasterMass
                 For y = 10 To Panel.Height Step RasterMass
-                    pt.X = x
-                    pt.Y = y
                     ' A 1 by 1 ellipse renders as a single dot at the grid point.
-                    gg.DrawEllipse(pp, pt.X, pt.Y, 1, 1)
+                    gg.DrawEllipse(pp, x, y, 1, 1)
                 Next
             Next
         End If
