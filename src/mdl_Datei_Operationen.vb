@@ -158,8 +158,8 @@ Module mdl_Datei_Operationen
     ' Hole aus einem Anweisungs-String, die X- und Y-Koordinaten, um wieder das Objekt zu erzeugen
     Public Function HolePositionAusString(ByVal AnweisungOderBlockName As String) As Point
         Dim returnPoint As New Point
-        returnPoint.X = "0"
-        returnPoint.Y = "0"
+        returnPoint.X = 0
+        returnPoint.Y = 0
 
         Dim StringLenght As Integer
         Dim StringPosition As Integer
